@@ -1,6 +1,5 @@
 Namespace My
     Partial Friend Class MyApplication
-
         Public Sub New()
             MyBase.New(ApplicationServices.AuthenticationMode.Windows)
             Me.EnableVisualStyles = True

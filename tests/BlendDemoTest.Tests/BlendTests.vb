@@ -8,9 +8,9 @@ Public Class BlendTests
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(b, 1, x, 20, 0)})
     End Sub
 
-    Private Shared Sub AssertPainted(ByVal d As DemoBlend, ByVal x As Integer, ByVal y As Integer, ByVal c As Color)
-        Dim bmp As New Bitmap(d.Width, d.Height)
-        d.DrawToBitmap(bmp, d.ClientRectangle)
+    Private Shared Sub AssertPainted(ByVal f As Form1, ByVal x As Integer, ByVal y As Integer, ByVal c As Color)
+        Dim bmp As New Bitmap(200, 100)
+        f.DemoBlend1.DrawToBitmap(bmp, f.DemoBlend1.ClientRectangle)
         Dim p As Color = bmp.GetPixel(x, y)
         Assert.InRange(Math.Abs(CInt(p.R) - c.R) + Math.Abs(CInt(p.G) - c.G) + Math.Abs(CInt(p.B) - c.B), 0, 60)
     End Sub
@@ -22,10 +22,10 @@ Public Class BlendTests
             Assert.Same(f.DemoBlend1.gColorBlend, Field(f, "gblender").gColorBlend)
             Press(f.DemoBlend1, MouseButtons.Right, 10)
             Field(f, "popup").Close()
-            AssertPainted(f.DemoBlend1, 100, 6, Color.AliceBlue)
-            AssertPainted(f.DemoBlend1, 100, 93, Color.Navy)
-            AssertPainted(f.DemoBlend1, 4, 50, Color.Black)
-            AssertPainted(f.DemoBlend1, 5, 50, Color.RoyalBlue)
+            AssertPainted(f, 100, 6, Color.AliceBlue)
+            AssertPainted(f, 100, 93, Color.Navy)
+            AssertPainted(f, 4, 50, Color.Black)
+            AssertPainted(f, 5, 50, Color.RoyalBlue)
         End Using
     End Sub
 
@@ -39,7 +39,8 @@ Public Class BlendTests
             Assert.False(popup.Visible)
             Press(f.DemoBlend1, MouseButtons.Right, 10)
             Assert.True(popup.Visible)
-            Press(ed, MouseButtons.Left, 90)
+            Press(ed, MouseButtons.Left, 250)
+            Press(ed, MouseButtons.Left, 10)
             ed.cboColor.SelectedItem = KnownColor.Red
             Press(ed, MouseButtons.Right, 170)
             Press(ed, MouseButtons.Right, 330)
@@ -50,11 +51,11 @@ Public Class BlendTests
             ed.cboBorder.SelectedItem = KnownColor.Lime
             popup.Close()
             Dim b As cBlenderItems = f.DemoBlend1.gColorBlend
-            Assert.Equal({Color.AliceBlue, Color.Red, Color.Navy}, b.cbColor)
-            Assert.Equal({0.0!, 0.25!, 1.0!}, b.cbPosition)
+            Assert.Equal({Color.Red, Color.RoyalBlue, Color.Navy}, b.cbColor)
+            Assert.Equal({0.0!, 0.75!, 1.0!}, b.cbPosition)
             Assert.Equal({eBlendPathShape.Rectangle, LinearGradientMode.Horizontal}, {b.BlendPathShape, b.BlendGradientMode})
-            AssertPainted(f.DemoBlend1, 2, 50, Color.Lime)
-            AssertPainted(f.DemoBlend1, 50, 50, Color.Navy)
+            AssertPainted(f, 2, 50, Color.Lime)
+            AssertPainted(f, 50, 50, Color.Navy)
         End Using
     End Sub
 
