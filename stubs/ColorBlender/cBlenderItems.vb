@@ -1,4 +1,4 @@
-' Stands in for the ColorBlender library: a blend, its focal points and their design-time converter.
+' Stands in for the ColorBlender library: the blend types and their design-time converter.
 <TypeConverter(GetType(cBlendConverter))>
 Public Class cBlenderItems
     Public Enum eBlendGradientType

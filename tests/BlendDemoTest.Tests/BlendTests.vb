@@ -33,7 +33,7 @@ Public Class BlendTests
     Public Sub RightClickEditsReachDemoBlend1()
         Using f As New Form1
             f.Show()
-            Dim popup As Object = Field(f, "popup")
+            Dim popup = Field(f, "popup")
             Dim ed As gColorBlender = Field(f, "gblender")
             Press(f.DemoBlend1, MouseButtons.Left, 10)
             Assert.False(popup.Visible)
