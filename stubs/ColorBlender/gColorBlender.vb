@@ -95,12 +95,11 @@ Public Class gColorBlender
     End Sub
 
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        If e.Y > 41 Then Return
         Dim p As Single = (e.X - Me.rcBar.Left) / Me.rcBar.Width
         Dim colors As New List(Of Color)(Me.oBlend.cbColor), positions As New List(Of Single)(Me.oBlend.cbPosition)
         Dim i As Integer = positions.FindIndex(Function(q) Math.Abs(q - p) * Me.rcBar.Width <= 4)
-        If e.Y > 41 Then
-            Return
-        ElseIf i < 0 AndAlso e.Button = MouseButtons.Left AndAlso Me.rcBar.Contains(e.Location) Then
+        If i < 0 AndAlso e.Button = MouseButtons.Left AndAlso Me.rcBar.Contains(e.Location) Then
             i = positions.FindIndex(Function(q) q > p)
             colors.Insert(i, colors(i - 1))
             positions.Insert(i, p)
