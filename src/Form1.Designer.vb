@@ -22,8 +22,8 @@ Partial Class Form1
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim CbBlendItems As ColorBlender.cBlenderItems = New ColorBlender.cBlenderItems
-        Dim BlendTypeFocalPoints As ColorBlender.cFocalPoints = New ColorBlender.cFocalPoints
+        Dim CBlenderItems1 As ColorBlender.cBlenderItems = New ColorBlender.cBlenderItems
+        Dim CFocalPoints1 As ColorBlender.cFocalPoints = New ColorBlender.cFocalPoints
         Me.DemoBlend1 = New BlendDemoTest.DemoBlend
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
@@ -32,18 +32,18 @@ Partial Class Form1
         'DemoBlend1
         '
         Me.DemoBlend1.BorderThickness = 5
-        CbBlendItems.BlendGradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
-        CbBlendItems.BlendGradientType = ColorBlender.cBlenderItems.eBlendGradientType.LinearGradientBrush
-        CbBlendItems.BlendPathShape = ColorBlender.cBlenderItems.eBlendPathShape.Ellipse
-        CbBlendItems.BorderColor = System.Drawing.Color.Black
-        CbBlendItems.cbColor = New System.Drawing.Color() {System.Drawing.Color.AliceBlue, System.Drawing.Color.RoyalBlue, System.Drawing.Color.Navy}
-        CbBlendItems.cbPosition = New Single() {0.0!, 0.5!, 1.0!}
-        BlendTypeFocalPoints.CenterPtX = 0.5!
-        BlendTypeFocalPoints.CenterPtY = 0.5!
-        BlendTypeFocalPoints.FocusPtX = 0.0!
-        BlendTypeFocalPoints.FocusPtY = 0.0!
-        CbBlendItems.FocalPoints = BlendTypeFocalPoints
-        Me.DemoBlend1.gColorBlend = CbBlendItems
+        CBlenderItems1.BlendGradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        CBlenderItems1.BlendGradientType = ColorBlender.cBlenderItems.eBlendGradientType.LinearGradientBrush
+        CBlenderItems1.BlendPathShape = ColorBlender.cBlenderItems.eBlendPathShape.Ellipse
+        CBlenderItems1.BorderColor = System.Drawing.Color.Black
+        CBlenderItems1.cbColor = New System.Drawing.Color() {System.Drawing.Color.AliceBlue, System.Drawing.Color.RoyalBlue, System.Drawing.Color.Navy}
+        CBlenderItems1.cbPosition = New Single() {0.0!, 0.5!, 1.0!}
+        CFocalPoints1.CenterPtX = 0.5!
+        CFocalPoints1.CenterPtY = 0.5!
+        CFocalPoints1.FocusPtX = 0.0!
+        CFocalPoints1.FocusPtY = 0.0!
+        CBlenderItems1.FocalPoints = CFocalPoints1
+        Me.DemoBlend1.gColorBlend = CBlenderItems1
         Me.DemoBlend1.Location = New System.Drawing.Point(72, 98)
         Me.DemoBlend1.Name = "DemoBlend1"
         Me.DemoBlend1.Size = New System.Drawing.Size(200, 100)
